@@ -13,7 +13,8 @@ Public Class frmMain
 
     Private Sub btnContinue_Click(sender As Object, e As EventArgs) Handles btnContinue.Click
         ' Main finishes the download and viewer launch before returning, so the form closes only
-        ' afterwards.
+        ' afterwards; Continue is disabled first, so that a click during the download is ignored.
+        btnContinue.Enabled = False
         Main()
         Me.Close()
     End Sub

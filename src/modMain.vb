@@ -36,13 +36,13 @@ Module modMain
     Public hConnection As Long
 
     Declare Function FtpGetFile Lib "wininet.dll" Alias "FtpGetFileA" _
-                            (ByVal hFtpSession As Long, _
+                            (ByVal hFtpSession As IntPtr, _
                             ByVal lpszRemoteFile As String, _
                             ByVal lpszNewFile As String, _
                             ByVal fFailIfExists As Boolean, _
-                            ByVal dwFlagsAndAttributes As Long, _
-                            ByVal dwFlags As Long, _
-                            ByVal dwContext As Long) As Boolean
+                            ByVal dwFlagsAndAttributes As Integer, _
+                            ByVal dwFlags As Integer, _
+                            ByVal dwContext As IntPtr) As Boolean
 
     ''' <summary>
     ''' If APPDATA is "C:\Data", userAppData ends as "C:\Data\MnAppsData\" and the D3 file is saved
@@ -114,14 +114,15 @@ Module modMain
             addr = "ftp://files.geodata.example/Geod/Google/PrideRio_Geodetic_ControlD9.kmz"
             locFileName = userAppData + kmzD9Name
         End If
-        Dim fileStream As System.IO.Stream
+        Dim fileStream As System.IO.Stream = Nothing
+        Dim responseStream As System.IO.Stream = Nothing
         Try
             ' The server is read with an anonymous login and an empty password.
             Dim request As System.Net.FtpWebRequest = System.Net.WebRequest.Create(addr)
             request.Credentials = New System.Net.NetworkCredential("anonymous", "")
             request.Method = System.Net.WebRequestMethods.Ftp.DownloadFile
 
-            Dim responseStream As System.IO.Stream = request.GetResponse().GetResponseStream
+            responseStream = request.GetResponse().GetResponseStream
             ' File.Create overwrites an earlier copy with the same name, so each run saves the
             ' latest file.
             fileStream = System.IO.File.Create(locFileName)
@@ -141,12 +142,13 @@ Module modMain
                     Application.DoEvents()
                 End If
             Loop
-            fileStream.Close()
-            responseStream.Close()
         Catch ex As Exception
             ' After a failed download the error is shown and the viewer is still started with
             ' whatever file is at locFileName.
             MessageBox.Show(ex.Message)
+        Finally
+            If fileStream IsNot Nothing Then fileStream.Close()
+            If responseStream IsNot Nothing Then responseStream.Close()
         End Try
         'Start Google Earth...
         If System.IO.File.Exists("C:\Program Files\Google\Google Earth Pro\client\googleearth.exe") = True Then

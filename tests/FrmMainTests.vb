@@ -98,4 +98,27 @@ Public Class FrmMainTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ContinueClickedAgainDuringTheDownloadIsIgnored()
+        File.Move(served, served + ".away")
+        Try
+            ' Large enough that the download still runs when the timer first ticks.
+            File.WriteAllBytes(served, New Byte(4999999) {})
+            Using again As New Timer With {.Interval = 1}
+                AddHandler again.Tick, Sub()
+                                           again.Stop()
+                                           MyProject.Forms.frmMain.btnContinue.PerformClick()
+                                       End Sub
+                again.Start()
+                Dim captions As List(Of String) = Nothing
+                Dim saved = ContinueWithDistrict3(captions)
+                Assert.Equal(File.ReadAllBytes(served), File.ReadAllBytes(saved))
+                Assert.Equal({"Google Earth not Found."}, captions)
+            End Using
+        Finally
+            File.Delete(served)
+            File.Move(served + ".away", served)
+        End Try
+    End Sub
+
 End Class
