@@ -3,7 +3,7 @@ Public Class frmMain
     ''' <summary>
     ''' Setting focus on load makes Continue the focused control when the form first appears.
     ''' </summary>
-    Private Sub About_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         btnContinue.Focus()
     End Sub
 
