@@ -69,7 +69,7 @@ Module modMain
     ''' </summary>
     Public Sub downloadFile()
 
-        Dim spcGoogleEarth, spcFileName As String
+        Dim spcGoogleEarth As String
         Dim buffer(1023) As Byte
         Dim n, t As Integer
 
@@ -153,12 +153,10 @@ Module modMain
         'Start Google Earth...
         If System.IO.File.Exists("C:\Program Files\Google\Google Earth Pro\client\googleearth.exe") = True Then
             spcGoogleEarth = """C:\Program Files\Google\Google Earth Pro\client\googleearth.exe"""
-            spcFileName = locFileName
-            System.Diagnostics.Process.Start(spcGoogleEarth, spcFileName)
+            System.Diagnostics.Process.Start(spcGoogleEarth, locFileName)
         ElseIf System.IO.File.Exists("C:\Program Files (x86)\Google\Google Earth\client\googleearth.exe") = True Then
             spcGoogleEarth = """C:\Program Files (x86)\Google\Google Earth\client\googleearth.exe"""
-            spcFileName = locFileName
-            System.Diagnostics.Process.Start(spcGoogleEarth, spcFileName)
+            System.Diagnostics.Process.Start(spcGoogleEarth, locFileName)
         Else
             MsgBox("Error!", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Google Earth not Found.")
         End If
